@@ -1,0 +1,60 @@
+Option Strict Off
+Option Explicit On
+
+Imports CrystalDecisions
+Imports CrystalDecisions.CrystalReports.Engine
+Imports CrystalDecisions.Shared
+Imports CrystalDecisions.ReportSource
+Imports System.ComponentModel
+''' <summary>
+''' Lets a report viewer cache PRR17A_Report. Every property below returns a fixed value and ignores
+''' assignment.
+''' </summary>
+<ToolboxBitmapAttribute(GetType(CrystalDecisions.Shared.ExportOptions), "report.bmp")>  _
+Public Class CachedPRR17A_Report
+	Inherits Component
+	Implements ICachedReport
+	Public Sub New()
+	End Sub
+
+	Public Overridable Overloads Property IsCacheable() As Boolean Implements CrystalDecisions.ReportSource.ICachedReport.IsCacheable
+		Get
+			Return True
+		End Get
+		Set
+			' data is always cacheable, do nothing
+		End Set
+	End Property
+
+	Public Overridable Overloads Property ShareDBLogonInfo() As Boolean Implements CrystalDecisions.ReportSource.ICachedReport.ShareDBLogonInfo
+		Get
+			' False keeps database logon details from being shared between cached instances.
+			Return False
+		End Get
+		Set
+			' do nothing
+		End Set
+	End Property
+
+	Public Overridable Overloads Property CacheTimeOut() As TimeSpan Implements CrystalDecisions.ReportSource.ICachedReport.CacheTimeOut
+		Get
+			Return CachedReportConstants.DEFAULT_TIMEOUT
+		End Get
+		Set
+			' do nothing
+		End Set
+	End Property
+
+	Public Overridable Overloads Function CreateReport() As ReportDocument Implements CrystalDecisions.ReportSource.ICachedReport.CreateReport
+		' Each call builds a fresh report and passes on this component's Site.
+		Dim rpt As PRR17A_Report = New PRR17A_Report()
+		rpt.Site = Site
+		Return rpt
+	End Function
+
+	Public Overridable Overloads Function GetCustomizedCacheKey(ByVal request As RequestContext) As String Implements CrystalDecisions.ReportSource.ICachedReport.GetCustomizedCacheKey
+		' Nothing means no customized key, so the cache uses the engine's own key.
+		Dim key As String = Nothing
+		Return key
+	End Function
+End Class

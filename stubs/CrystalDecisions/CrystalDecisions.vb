@@ -51,7 +51,6 @@ Namespace CrystalDecisions.CrystalReports.Engine
                     Select Case entry(0)
                         Case "Section" : sections.Add(New Section(entry(1)))
                         Case "Parameter" : parameters.Add(New ParameterField(entry(1)))
-                        Case ""
                         Case Else : Throw New InvalidDataException(FullResourceName & ": unknown entry " & line)
                     End Select
                     line = reader.ReadLine()

@@ -8,7 +8,7 @@ Imports CrystalDecisions.ReportSource
 Imports CrystalDecisions.CrystalReports.Engine
 
 ''' <summary>
-''' Cacheable wrapper a viewer can use in place of PRR24_Report. Every property is fixed, and every
+''' Cacheable wrapper a viewer can use in place of PRR21B_Report. Every property is fixed, and every
 ''' setter ignores writes.
 ''' </summary>
 <ToolboxBitmapAttribute(GetType(ExportOptions), "report.bmp")> _

@@ -148,7 +148,7 @@ Public Class CachedPRR04A_Report_A4half
         Dim rpt As PRR04A_Report_A4half = New PRR04A_Report_A4half
         ' Passes this component's site on to the report. When the component has no container, Site
         ' is Nothing and so is the report's.
-        CType(rpt, CrystalDecisions.CrystalReports.Engine.ReportDocument).Site = Me.Site
+        rpt.Site = Me.Site
         Return rpt
     End Function
 

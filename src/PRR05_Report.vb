@@ -154,7 +154,7 @@ Public Class CachedPRR05_Report
         ' Builds a new document on each call, so one caller's parameter values never reach
         ' another's instance.
         Dim rpt As PRR05_Report = New PRR05_Report
-        CType(rpt, CrystalDecisions.CrystalReports.Engine.ReportDocument).Site = Me.Site
+        rpt.Site = Me.Site
         Return rpt
     End Function
 

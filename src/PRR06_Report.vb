@@ -138,7 +138,7 @@ Public Class CachedPRR06_Report
         Dim rpt As PRR06_Report = New PRR06_Report
         ' The new report takes this component's site. When the component has no site, the report
         ' has none either.
-        CType(rpt, CrystalDecisions.CrystalReports.Engine.ReportDocument).Site = Me.Site
+        rpt.Site = Me.Site
         Return rpt
     End Function
 

@@ -139,7 +139,7 @@ Public Class CachedPRR07_Report
         Dim rpt As PRR07_Report = New PRR07_Report
         ' Site is copied from this component and is Nothing when the component sits in no
         ' container.
-        CType(rpt, CrystalDecisions.CrystalReports.Engine.ReportDocument).Site = Me.Site
+        rpt.Site = Me.Site
         Return rpt
     End Function
 

@@ -172,7 +172,7 @@ Public Class CachedPRR10_Report
         ' A new document is made per call, so parameter values set on one never leak into another.
         Dim rpt As PRR10_Report = New PRR10_Report
         ' The report takes this component's site, which is Nothing when there is no container.
-        CType(rpt, CrystalDecisions.CrystalReports.Engine.ReportDocument).Site = Me.Site
+        rpt.Site = Me.Site
         Return rpt
     End Function
 

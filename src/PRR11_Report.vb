@@ -146,7 +146,7 @@ Public Class CachedPRR11_Report
         ' Returns a new document every time, so callers never share one.
         Dim rpt As PRR11_Report = New PRR11_Report
         ' The component's site is passed on and is Nothing outside a container.
-        CType(rpt, CrystalDecisions.CrystalReports.Engine.ReportDocument).Site = Me.Site
+        rpt.Site = Me.Site
         Return rpt
     End Function
 

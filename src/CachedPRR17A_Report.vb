@@ -54,7 +54,6 @@ Public Class CachedPRR17A_Report
 
 	Public Overridable Overloads Function GetCustomizedCacheKey(ByVal request As RequestContext) As String Implements CrystalDecisions.ReportSource.ICachedReport.GetCustomizedCacheKey
 		' Nothing means no customized key, so the cache uses the engine's own key.
-		Dim key As String = Nothing
-		Return key
+		Return Nothing
 	End Function
 End Class

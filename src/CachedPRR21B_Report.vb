@@ -59,7 +59,6 @@ Public Class CachedPRR21B_Report
     Public Overridable Function GetCustomizedCacheKey(ByVal request As RequestContext) As String Implements ICachedReport.GetCustomizedCacheKey
         ' Returns Nothing for every request. This method adds nothing from the request, such as
         ' the pay date, to the cache key.
-        Dim key As String = Nothing
-        Return key
+        Return Nothing
     End Function
 End Class

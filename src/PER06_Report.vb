@@ -193,8 +193,6 @@ Public Class CachedPER06_Report
     End Function
 
     Public Overridable Function GetCustomizedCacheKey(ByVal request As CrystalDecisions.Shared.RequestContext) As System.String Implements CrystalDecisions.ReportSource.ICachedReport.GetCustomizedCacheKey
-        Dim key As String = Nothing
-
         '
         ' The key is used as an index into the Cache and must uniquely identify the client's
         ' instance of the report.
@@ -204,7 +202,7 @@ Public Class CachedPER06_Report
         ' Viewstate depending on the PageState persistence mechanism).
         '
 
-        Return key
+        Return Nothing
     End Function
 
 End Class

@@ -175,8 +175,6 @@ Public Class CachedPER55_Report
     End Function
 
     Public Overridable Function GetCustomizedCacheKey(ByVal request As CrystalDecisions.Shared.RequestContext) As System.String Implements CrystalDecisions.ReportSource.ICachedReport.GetCustomizedCacheKey
-        Dim key As String = Nothing
-
         '
         ' The key is used as an index into the Cache and must uniquely identify the client's
         ' instance of the report.
@@ -186,7 +184,7 @@ Public Class CachedPER55_Report
         ' Viewstate depending on the PageState persistence mechanism).
         '
 
-        Return key
+        Return Nothing
     End Function
 
 End Class

@@ -154,8 +154,6 @@ Public Class CachedPRR04A_Report_A4half
 
     Public Overridable Function GetCustomizedCacheKey(ByVal request As CrystalDecisions.Shared.RequestContext) As String Implements CrystalDecisions.ReportSource.ICachedReport.GetCustomizedCacheKey
         ' No custom key is built, so the cache uses its own key.
-        Dim key As String = Nothing
-
-        Return key
+        Return Nothing
     End Function
 End Class

@@ -160,8 +160,6 @@ Public Class CachedPRR05_Report
 
     Public Overridable Function GetCustomizedCacheKey(ByVal request As CrystalDecisions.Shared.RequestContext) As String Implements CrystalDecisions.ReportSource.ICachedReport.GetCustomizedCacheKey
         ' Returns Nothing, so no key is derived here from PAYDATE, PAYTYPE, BRANCH or PRINTDATE.
-        Dim key As String = Nothing
-
-        Return key
+        Return Nothing
     End Function
 End Class

@@ -144,8 +144,6 @@ Public Class CachedPRR06_Report
 
     Public Overridable Function GetCustomizedCacheKey(ByVal request As CrystalDecisions.Shared.RequestContext) As String Implements CrystalDecisions.ReportSource.ICachedReport.GetCustomizedCacheKey
         ' No custom key is built, so the cache decides the key itself.
-        Dim key As String = Nothing
-
-        Return key
+        Return Nothing
     End Function
 End Class

@@ -145,8 +145,6 @@ Public Class CachedPRR07_Report
 
     Public Overridable Function GetCustomizedCacheKey(ByVal request As CrystalDecisions.Shared.RequestContext) As String Implements CrystalDecisions.ReportSource.ICachedReport.GetCustomizedCacheKey
         ' No key is computed here, so the cache uses its own.
-        Dim key As String = Nothing
-
-        Return key
+        Return Nothing
     End Function
 End Class

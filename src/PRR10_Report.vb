@@ -178,8 +178,6 @@ Public Class CachedPRR10_Report
 
     Public Overridable Function GetCustomizedCacheKey(ByVal request As CrystalDecisions.Shared.RequestContext) As String Implements CrystalDecisions.ReportSource.ICachedReport.GetCustomizedCacheKey
         ' No custom key is built, so the cache falls back to its own.
-        Dim key As String = Nothing
-
-        Return key
+        Return Nothing
     End Function
 End Class

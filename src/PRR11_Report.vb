@@ -152,8 +152,6 @@ Public Class CachedPRR11_Report
 
     Public Overridable Function GetCustomizedCacheKey(ByVal request As CrystalDecisions.Shared.RequestContext) As String Implements CrystalDecisions.ReportSource.ICachedReport.GetCustomizedCacheKey
         ' Nothing is returned, so the cache picks its own key.
-        Dim key As String = Nothing
-
-        Return key
+        Return Nothing
     End Function
 End Class

@@ -204,8 +204,6 @@ Public Class CachedPRR29B_Report
     ''' Always returns Nothing. The request argument is never read.
     ''' </summary>
     Public Overridable Function GetCustomizedCacheKey(ByVal request As RequestContext) As String Implements ICachedReport.GetCustomizedCacheKey
-        Dim key As String
-        key = Nothing
-        Return key
+        Return Nothing
     End Function
 End Class

@@ -197,8 +197,6 @@ Public Class CachedPRR29_Report
     ''' supplied.
     ''' </summary>
     Public Overridable Function GetCustomizedCacheKey(ByVal request As RequestContext) As String Implements ICachedReport.GetCustomizedCacheKey
-        Dim key As String
-        key = Nothing
-        Return key
+        Return Nothing
     End Function
 End Class

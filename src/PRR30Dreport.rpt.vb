@@ -186,8 +186,6 @@ Public Class CachedPRR30D_Report
     ''' Nothing is always returned, whatever the request holds.
     ''' </summary>
     Public Overridable Function GetCustomizedCacheKey(ByVal request As RequestContext) As String Implements ICachedReport.GetCustomizedCacheKey
-        Dim key As String
-        key = Nothing
-        Return key
+        Return Nothing
     End Function
 End Class

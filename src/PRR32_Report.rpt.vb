@@ -215,8 +215,6 @@ Public Class CachedPRR32_Report
     ''' No request-specific key. The request is ignored and Nothing is returned.
     ''' </summary>
     Public Overridable Function GetCustomizedCacheKey(ByVal request As RequestContext) As String Implements ICachedReport.GetCustomizedCacheKey
-        Dim key As String
-        key = Nothing
-        Return key
+        Return Nothing
     End Function
 End Class

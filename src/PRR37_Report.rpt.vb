@@ -206,8 +206,6 @@ Public Class CachedPRR37_Report
     ''' Always returns Nothing. The request is not inspected.
     ''' </summary>
     Public Overridable Function GetCustomizedCacheKey(ByVal request As RequestContext) As String Implements ICachedReport.GetCustomizedCacheKey
-        Dim key As String
-        key = Nothing
-        Return key
+        Return Nothing
     End Function
 End Class

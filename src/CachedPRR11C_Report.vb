@@ -17,7 +17,7 @@ Public Class CachedPRR11C_Report
 	Public Sub New()
 	End Sub
 
-	Public Overridable Overloads Property IsCacheable() As Boolean Implements CrystalDecisions.ReportSource.ICachedReport.IsCacheable
+	Public Overridable Property IsCacheable() As Boolean Implements CrystalDecisions.ReportSource.ICachedReport.IsCacheable
 		Get
 			Return True
 		End Get
@@ -26,7 +26,7 @@ Public Class CachedPRR11C_Report
 		End Set
 	End Property
 
-	Public Overridable Overloads Property ShareDBLogonInfo() As Boolean Implements CrystalDecisions.ReportSource.ICachedReport.ShareDBLogonInfo
+	Public Overridable Property ShareDBLogonInfo() As Boolean Implements CrystalDecisions.ReportSource.ICachedReport.ShareDBLogonInfo
 		Get
 			' False keeps database logon details from being shared between cached instances.
 			Return False
@@ -36,7 +36,7 @@ Public Class CachedPRR11C_Report
 		End Set
 	End Property
 
-	Public Overridable Overloads Property CacheTimeOut() As TimeSpan Implements CrystalDecisions.ReportSource.ICachedReport.CacheTimeOut
+	Public Overridable Property CacheTimeOut() As TimeSpan Implements CrystalDecisions.ReportSource.ICachedReport.CacheTimeOut
 		Get
 			Return CachedReportConstants.DEFAULT_TIMEOUT
 		End Get
@@ -45,14 +45,14 @@ Public Class CachedPRR11C_Report
 		End Set
 	End Property
 
-	Public Overridable Overloads Function CreateReport() As ReportDocument Implements CrystalDecisions.ReportSource.ICachedReport.CreateReport
+	Public Overridable Function CreateReport() As ReportDocument Implements CrystalDecisions.ReportSource.ICachedReport.CreateReport
 		' Each call builds a fresh report and passes on this component's Site.
 		Dim rpt As PRR11C_Report = New PRR11C_Report()
 		rpt.Site = Site
 		Return rpt
 	End Function
 
-	Public Overridable Overloads Function GetCustomizedCacheKey(ByVal request As RequestContext) As String Implements CrystalDecisions.ReportSource.ICachedReport.GetCustomizedCacheKey
+	Public Overridable Function GetCustomizedCacheKey(ByVal request As RequestContext) As String Implements CrystalDecisions.ReportSource.ICachedReport.GetCustomizedCacheKey
 		' Nothing means no customized key, so the cache uses the engine's own key.
 		Return Nothing
 	End Function
